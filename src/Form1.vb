@@ -68,7 +68,7 @@ Public Class Form1
         End If
 
         If nbraid.Text = 1 Then
-            vague4.Text = "Recolte totale : " + CStr(inf(CDbl(metal.Text) / 2)) + " Metal, " + CStr(inf(CDbl(cristal.Text) / 2)) + " Cristal, " + CStr(inf(CDbl(deut.Text) / 2)) + " Deuterium. Il reste " + CStr(inf(CDbl(metal.Text) / 2)) + " M, " + CStr(inf(CDbl(cristal.Text) / 2)) + " C, " + CStr(inf(CDbl(deut.Text) / 2)) + " D."
+            vague4.Text = "Recolte totale : " + CStr(inf(CDbl(metal.Text) / 2)) + " Metal, " + CStr(inf(CDbl(cristal.Text) / 2)) + " Cristal, " + CStr(inf(CDbl(deut.Text) / 2)) + " Deuterium. Il reste " + CStr(sup(CDbl(metal.Text) - inf(CDbl(metal.Text) / 2))) + " M, " + CStr(sup(CDbl(cristal.Text) - inf(CDbl(cristal.Text) / 2))) + " C, " + CStr(sup(CDbl(deut.Text) - inf(CDbl(deut.Text) / 2))) + " D."
         End If
         If nbraid.Text = 2 Then
             vague4.Text = "Recolte totale : " + CStr(inf(CDbl(metal.Text) / 2) + inf(CDbl(metal.Text) / 4)) + " Metal, " + CStr(inf(CDbl(cristal.Text) / 2) + inf(CDbl(cristal.Text) / 4)) + " Cristal, " + CStr(inf(CDbl(deut.Text) / 2) + inf(CDbl(deut.Text) / 4)) + " Deuterium. Il reste " + CStr(sup(CDbl(metal.Text) - (inf(CDbl(metal.Text) / 2) + inf(CDbl(metal.Text) / 4)))) + " M, " + CStr(sup(CDbl(cristal.Text) - (inf(CDbl(cristal.Text) / 2) + inf(CDbl(cristal.Text) / 4)))) + " C, " + CStr(sup(CDbl(deut.Text) - (inf(CDbl(deut.Text) / 2) + inf(CDbl(deut.Text) / 4)))) + " D."
