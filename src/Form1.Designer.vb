@@ -171,6 +171,7 @@ Partial Class Form1
         '
         'nbraid
         '
+        Me.nbraid.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.nbraid.Items.AddRange(New Object() {"1", "2", "3"})
         Me.nbraid.Location = New System.Drawing.Point(8, 32)
         Me.nbraid.Name = "nbraid"

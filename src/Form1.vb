@@ -99,9 +99,11 @@ Public Class Form1
             cristal.Enabled = True
         End If
 
-        ' The button stays enabled once all three boxes have been filled.
-        If metal.Text <> "" And cristal.Text <> "" And deut.Text <> "" Then
+        ' The button is enabled only while the three amounts and Vb all hold numbers.
+        If IsNumeric(metal.Text) And IsNumeric(cristal.Text) And IsNumeric(deut.Text) And IsNumeric(nbvb.Text) Then
             calcul.Enabled = True
+        Else
+            calcul.Enabled = False
         End If
     End Sub
 
@@ -112,8 +114,10 @@ Public Class Form1
             deut.Enabled = True
         End If
 
-        If metal.Text <> "" And cristal.Text <> "" And deut.Text <> "" Then
+        If IsNumeric(metal.Text) And IsNumeric(cristal.Text) And IsNumeric(deut.Text) And IsNumeric(nbvb.Text) Then
             calcul.Enabled = True
+        Else
+            calcul.Enabled = False
         End If
     End Sub
 
@@ -121,8 +125,10 @@ Public Class Form1
         If IsNumeric(deut.Text) = False And deut.Text <> "" Then
             MsgBox("Uniquement des chiffres svp", , "Attention")
         End If
-        If metal.Text <> "" And cristal.Text <> "" And deut.Text <> "" Then
+        If IsNumeric(metal.Text) And IsNumeric(cristal.Text) And IsNumeric(deut.Text) And IsNumeric(nbvb.Text) Then
             calcul.Enabled = True
+        Else
+            calcul.Enabled = False
         End If
     End Sub
 
@@ -249,6 +255,11 @@ Public Class Form1
     Private Sub nbvb_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nbvb.TextChanged
         If IsNumeric(nbvb.Text) = False And nbvb.Text <> "" Then
             MsgBox("Uniquement des chiffres svp", , "Attention")
+        End If
+        If IsNumeric(metal.Text) And IsNumeric(cristal.Text) And IsNumeric(deut.Text) And IsNumeric(nbvb.Text) Then
+            calcul.Enabled = True
+        Else
+            calcul.Enabled = False
         End If
     End Sub
 End Class

@@ -106,11 +106,23 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub OkStaysDisabledUntilAllThreeAmountsAreFilled()
+    Public Sub OkIsEnabledOnlyWhileAllBoxesHoldNumbers()
         f.metal.Text = "1"
         f.cristal.Text = "1"
         Assert.False(f.calcul.Enabled)
         f.deut.Text = "1"
         Assert.True(f.calcul.Enabled)
+        ' Letters open the warning MsgBox; the timer closes it as the user would.
+        Dim t As New System.Windows.Forms.Timer() With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               System.Windows.Forms.Application.OpenForms(1).Close()
+                           End Sub
+        t.Start()
+        f.cristal.Text = "abc"
+        Assert.False(f.calcul.Enabled)
+        f.cristal.Text = "1"
+        f.nbvb.Text = ""
+        Assert.False(f.calcul.Enabled)
     End Sub
 End Class
