@@ -208,10 +208,9 @@ Public Class Form1
             For i = posmetal To poscristal
                 nbmetal = nbmetal + Mid(Rich.Text, i, 1)
             Next
-            Int(nbmetal)
             ' CDbl throws if the extracted span is not a number, which stops the fields read after
             ' it.
-            metal.Text = CDbl(nbmetal) + 1 - 1
+            metal.Text = CDbl(nbmetal)
         End If
 
         ' Find without MatchCase ignores case, so "deutérium" also matches "Deutérium".
@@ -222,8 +221,7 @@ Public Class Form1
             For i = poscristal To posdeut
                 nbcristal = nbcristal + Mid(Rich.Text, i, 1)
             Next
-            Int(nbcristal)
-            cristal.Text = CDbl(nbcristal) + 1 - 1
+            cristal.Text = CDbl(nbcristal)
         End If
 
         If Rich.Find("Deutérium") > 0 Then
@@ -232,8 +230,7 @@ Public Class Form1
             For i = posdeut To fin
                 nbdeut = nbdeut + Mid(Rich.Text, i, 1)
             Next
-            Int(nbdeut)
-            deut.Text = CDbl(nbdeut) + 1 - 1
+            deut.Text = CDbl(nbdeut)
         End If
     End Sub
 
