@@ -86,9 +86,9 @@ Public Class Form1
         sup = -Int(-num)
     End Function
 
-    Private Function inf(ByVal num2 As Double) As Double
+    Private Function inf(ByVal num As Double) As Double
         ' Floor, not truncation: inf(2.9) = 2 but inf(-2.1) = -3.
-        inf = Int(num2)
+        inf = Int(num)
     End Function
 
     Private Sub metal_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles metal.TextChanged
