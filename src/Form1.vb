@@ -200,9 +200,9 @@ Public Class Form1
 
         If Rich.Find("Métal") > 0 And Rich.Find("Cristal") > 0 Then
             nbmetal = ""
-            ' Each start offset is the word length + 3 (Métal 5+3, Cristal 7+2 after the -1 below,
-            ' Deutérium 9+2), so the word and the two characters after it are skipped; the end
-            ' stops two characters before the next word.
+            ' Mid is 1-based and Find 0-based, so Find + word length + 3 is the first character after
+            ' the word, ":" and a tab: Métal uses 5 + 3, while Cristal (7 + 2) and Deutérium (9 + 2)
+            ' start on the tab, which CDbl accepts. The end stops two characters before the next word.
             posmetal = Rich.Find("Métal") + 8
             poscristal = Rich.Find("Cristal") - 1
             For i = posmetal To poscristal
